@@ -45,8 +45,14 @@ Public Class VendorAdjustment
 	End Sub
 
 	Public Sub BindData() Implements IVendorAdjustment.BindData
-		bsVendor.DataMember = "cRSRVendorList"
+		' Mono takes no data member on the designer's Type data source, and so drops the
+		' designer's data members: the chain is joined again here, the vendor list first.
+		bsVendorAdjustment.DataSource = Nothing
 		bsVendor.DataSource = _presenter.DataService.DataRSR
+		bsVendor.DataMember = "cRSRVendorList"
+		bsVendorAdjustment.DataMember = "FilteredVendorAdj"
+		bsVendorAdjustment.DataSource = bsVendor
+		bsARFAdj.DataMember = "cARFD5AdjustmentList"
 
 		'Set the combo list on the navigator
 		NavigatorControl.DisplayMember = "Description"
