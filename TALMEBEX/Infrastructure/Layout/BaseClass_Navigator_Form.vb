@@ -58,7 +58,11 @@ Namespace Infrastructure.Layout
         ''' <summary>Validation goes on, then a new item is added to the binding source and opened for editing.</summary>
         Protected Overridable Sub OnAddNewItemClick()
             _enableValidate = True
-            NavigatorControl.BindingSource.AddNew()
+            ' The records have no parameterless constructor: the form's AddingNew handler makes them.
+            ' Mono leaves the current record where it was, so the new one is made current here.
+            Dim source As BindingSource = NavigatorControl.BindingSource
+            source.AllowNew = True
+            source.Position = source.IndexOf(source.AddNew())
             BeginEdit()
         End Sub
 
