@@ -206,7 +206,7 @@ Public Class VendorAdjustment
 			Me.lblPayment.Visible = False
 			Me.lblPAN.Visible = True
 			Me.txtPANValue.Visible = True
-			Me.dtePayment.Visible = _presenter.IsEBTState AndAlso Not CBool(_presenter.IsOnlineEBT)
+			Me.dtePayment.Visible = _presenter.IsEBTState AndAlso Not _presenter.IsOnlineEBT().GetValueOrDefault()
 		Else
 			Me.lblType.Visible = False
 			Me.rdoType.Visible = False
