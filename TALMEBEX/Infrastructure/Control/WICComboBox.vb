@@ -9,6 +9,10 @@ Namespace Infrastructure.Control
 
         Private _value As Object
 
+        Public Sub New()
+            WriteEmptyAsNothing(Me)
+        End Sub
+
         Public Property AllowNull As Boolean
         Public Property MyList As Object
         Public Property MyActiveList As Object
@@ -57,6 +61,15 @@ Namespace Infrastructure.Control
     End Class
 
     Friend Module Bindings
+        ''' <summary>
+        ''' Mono writes an empty control value to the record as DBNull, which a Nullable property
+        ''' refuses (and the form then will not close): the control's bindings write Nothing instead.
+        ''' </summary>
+        Friend Sub WriteEmptyAsNothing(ByVal ctl As System.Windows.Forms.Control)
+            AddHandler ctl.DataBindings.CollectionChanged,
+                Sub(sender, e) If e.Action = CollectionChangeAction.Add Then DirectCast(e.Element, Binding).DataSourceNullValue = Nothing
+        End Sub
+
         ''' <summary>Writes the control's values to the bound record, also where the binding never updates it.</summary>
         Friend Sub WriteBindings(ByVal ctl As System.Windows.Forms.Control)
             For Each bound As Binding In ctl.DataBindings

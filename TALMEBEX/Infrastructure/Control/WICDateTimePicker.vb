@@ -37,6 +37,7 @@ Namespace Infrastructure.Control
 
         Public Sub New()
             Format = DateTimePickerFormat.Custom
+            WriteEmptyAsNothing(Me)
         End Sub
 
         Public Shadows Property CustomFormat As String

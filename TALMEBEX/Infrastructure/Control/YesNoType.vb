@@ -25,6 +25,7 @@ Namespace Infrastructure.Control
             Controls.Add(row)
             AddHandler _yes.Click, AddressOf Choice_Click
             AddHandler _no.Click, AddressOf Choice_Click
+            WriteEmptyAsNothing(Me)
         End Sub
 
         Public Property YesText As String

@@ -47,6 +47,31 @@ Namespace Infrastructure.Layout
         Protected Overridable Sub MakeReadOnly(ByVal value As Boolean)
         End Sub
 
+        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+            If NavigatorControl.BindingSource IsNot Nothing Then AddHandler NavigatorControl.BindingSource.ListChanged, AddressOf Source_ListChanged
+            MyBase.OnLoad(e)
+        End Sub
+
+        ''' <summary>
+        ''' Mono shows no change that the current record makes to itself (an approver stamped on
+        ''' it, say): the controls bound to the changed property read it again.
+        ''' </summary>
+        Private Sub Source_ListChanged(ByVal sender As Object, ByVal e As ListChangedEventArgs)
+            If e.ListChangedType = ListChangedType.ItemChanged AndAlso e.PropertyDescriptor IsNot Nothing _
+                    AndAlso e.NewIndex = NavigatorControl.BindingSource.Position Then
+                ReadBoundValues(Me, sender, e.PropertyDescriptor.Name)
+            End If
+        End Sub
+
+        Private Shared Sub ReadBoundValues(ByVal parent As System.Windows.Forms.Control, ByVal source As Object, ByVal field As String)
+            For Each ctl As System.Windows.Forms.Control In parent.Controls
+                For Each bound As Binding In ctl.DataBindings
+                    If bound.DataSource Is source AndAlso bound.BindingMemberInfo.BindingField = field Then bound.ReadValue()
+                Next
+                ReadBoundValues(ctl, source, field)
+            Next
+        End Sub
+
         ''' <summary>Add, Edit and Delete follow the rights; Edit and Delete need a record.</summary>
         Protected Overridable Sub SetSecurity()
             Dim hasItem As Boolean = NavigatorControl.BindingSource IsNot Nothing AndAlso NavigatorControl.BindingSource.Count > 0
