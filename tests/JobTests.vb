@@ -125,6 +125,8 @@ Public Class JobTests
             Assert.Contains("Description is required.", panel.Messages)
             Assert.False(panel.Navigator.EnableNavigation)
             Assert.False(view.rdoApproved.Enabled)
+            panel.ClickShell("Save")
+            Assert.Equal("Correct the errors before saving.", panel.Shell.lblStatus.Text)
             panel.Type(view.txtDescription, "Refund")
             Assert.DoesNotContain("Description is required.", panel.Messages)
             panel.Type(view.txtAmountValue, "12.50")
@@ -164,7 +166,7 @@ Public Class JobTests
             panel.Click(panel.Navigator.btnEdit)
             panel.Type(view.txtDescription, "Second, corrected")
             panel.Click(view.rdoType.Controls(0).Controls(0))
-            panel.Click(panel.Shell.Controls.OfType(Of FlowLayoutPanel).Single().Controls(0))
+            panel.ClickShell("Save")
             Assert.True(view.txtDescription.ReadOnly)
             panel.Shell.Close()
             panel.Open("clerk")
@@ -180,7 +182,7 @@ Public Class JobTests
     <Fact>
     Public Sub ClosesThePanel()
         Using panel As New Panel()
-            panel.Click(panel.Shell.Controls.OfType(Of FlowLayoutPanel).Single().Controls(1))
+            panel.ClickShell("Close")
             Assert.True(panel.Shell.IsDisposed)
             Assert.Null(panel.View.CurrentVendorAdj)
         End Using

@@ -18,7 +18,7 @@ Friend Class Panel
     ''' <param name="onlineEbt">The office's online-EBT setting; Nothing leaves it out.</param>
     Public Sub New(Optional ByVal user As String = "boss", Optional ByVal onlineEbt As String = "false", Optional ByVal dataFile As String = Nothing)
         Me.DataFile = If(dataFile, Path.GetTempFileName())
-        If dataFile Is Nothing Then WriteData(onlineEbt)
+        If dataFile Is Nothing Then AgencyData(onlineEbt).Save(Me.DataFile)
         Open(user)
     End Sub
 
@@ -28,7 +28,8 @@ Friend Class Panel
         Application.DoEvents()
     End Sub
 
-    Private Sub WriteData(ByVal onlineEbt As String)
+    ''' <summary>An office, three staff persons (all rights, no approval, nothing), codes, a message and a vendor.</summary>
+    Public Shared Function AgencyData(Optional ByVal onlineEbt As String = "false") As XElement
         Dim la As String = "1a000000-0000-0000-0000-000000000001"
         Dim rights = <UnitAccess Unit="Adjustments" LA_ID=<%= la %> CanAdd="true" CanEdit="true" CanDelete="true"/>
         Dim office = <Office IsEbtFoodDelivery="true"/>
@@ -58,8 +59,8 @@ Friend Class Panel
                     </ARF>
                 </Vendor>
             </AgencyData>
-        data.Save(DataFile)
-    End Sub
+        Return data
+    End Function
 
     Public ReadOnly Property View As VendorAdjustment
         Get
@@ -82,6 +83,10 @@ Friend Class Panel
     Public Sub Click(ByVal target As Object)
         target.PerformClick()
         Application.DoEvents()
+    End Sub
+
+    Public Sub ClickShell(ByVal caption As String)
+        Click(Shell.Controls.OfType(Of FlowLayoutPanel).Single().Controls.Cast(Of Control).Single(Function(b) b.Text = caption))
     End Sub
 
     ''' <summary>Shows the adjustment of that description in the navigator.</summary>

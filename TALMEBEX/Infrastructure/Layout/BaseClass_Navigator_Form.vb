@@ -135,6 +135,9 @@ Namespace Infrastructure.Layout
             Dim row As New FlowLayoutPanel With {.Dock = DockStyle.Fill}
             row.Controls.AddRange(New System.Windows.Forms.Control() {lblNavigator, cboNavigator, btnAdd, btnEdit, btnDelete})
             Controls.Add(row)
+            ' A record without a display value (a new one) shows empty, not Mono's type name.
+            cboNavigator.FormattingEnabled = True
+            AddHandler cboNavigator.Format, Sub(sender, e) If e.Value Is e.ListItem Then e.Value = ""
         End Sub
 
         ''' <summary>The records the combo lists; picking one makes it current.</summary>
