@@ -43,7 +43,7 @@ Public Class ShellForm
         Panel = WorkItem.AddNew(Of VendorAdjustment.VendorAdjustment)()
 
         Text = "Vendor Adjustments"
-        Size = New Size(860, 760)
+        Size = New Size(Panel.Width + 40, 800)
         Dim host As New Panel With {.Dock = DockStyle.Fill, .AutoScroll = True}
         host.Controls.Add(Panel)
         Dim buttons As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 32}
