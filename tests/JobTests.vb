@@ -129,11 +129,7 @@ Public Class JobTests
             Assert.Equal("Correct the errors before saving.", panel.Shell.lblStatus.Text)
             panel.Type(view.txtDescription, "Refund")
             Assert.DoesNotContain("Description is required.", panel.Messages)
-            panel.Type(view.txtAmountValue, "12.50")
-            panel.Click(view.rdoAdjustmentType.Controls(0).Controls(0))
-            panel.Click(view.rdoType.Controls(0).Controls(0))
-            CType(view.dtePayment, DateTimePicker).Value = New Date(2026, 12, 1)
-            Application.DoEvents()
+            panel.FillSummary("Refund")
             Assert.Empty(panel.Messages)
             Assert.True(panel.Navigator.EnableNavigation)
             Assert.True(view.rdoApproved.Enabled)
@@ -146,7 +142,10 @@ Public Class JobTests
             Dim view = panel.View
             Dim first = view.CurrentVendorAdj
             Dim arf = view.CurrentVendor.cARFList(0)
-            ConfirmNextMessageBox()
+            AnswerNextMessageBox("No")
+            panel.Click(panel.Navigator.btnDelete)
+            Assert.Contains(first, view.CurrentVendor.cVendorAdjustmentList)
+            AnswerNextMessageBox("Yes")
             panel.Click(panel.Navigator.btnDelete)
             Assert.DoesNotContain(first, view.CurrentVendor.cVendorAdjustmentList)
             Assert.Contains(first, view.CurrentVendor.cVendorAdjustmentDeletedList)
@@ -161,21 +160,24 @@ Public Class JobTests
     Public Sub SavesAddsChangesDeletesAndUnlinksForTheNextStart()
         Using panel As New Panel()
             Dim view = panel.View
-            ConfirmNextMessageBox()
+            AnswerNextMessageBox("Yes")
             panel.Click(panel.Navigator.btnDelete)
+            panel.Click(panel.Navigator.btnAdd)
+            panel.FillSummary("Third")
+            panel.GoTo("Second")
             panel.Click(panel.Navigator.btnEdit)
             panel.Type(view.txtDescription, "Second, corrected")
-            panel.Click(view.rdoType.Controls(0).Controls(0))
+            panel.PickDate(view.dtmDate, New Date(2026, 10, 29))
             panel.ClickShell("Save")
             Assert.True(view.txtDescription.ReadOnly)
             panel.Shell.Close()
             panel.Open("clerk")
-            Dim vendor = panel.View.CurrentVendor
-            Assert.Equal({"Second, corrected", "Approved", "Sent"}, vendor.cVendorAdjustmentList.Select(Function(a) a.Description))
-            Assert.Equal("boss", vendor.cVendorAdjustmentList(0).ModifiedUserName)
-            Assert.Null(vendor.cVendorAdjustmentList(1).ModifiedUserName)
-            Assert.Null(vendor.cARFList(0).VendorAdj_ID)
-            Assert.Null(vendor.cARFList(0).cARFD4List(0).IncludeVenAdjIn)
+            Dim adjustments = panel.View.CurrentVendor.cVendorAdjustmentList
+            Assert.Equal({"Second, corrected", "Approved", "Sent", "Third"}, adjustments.Select(Function(a) a.Description))
+            Assert.Equal(New Date(2026, 10, 29, 14, 30, 0), adjustments(0).OrigDtTime.Value)
+            Assert.Equal({"boss", Nothing, Nothing, "boss"}, adjustments.Select(Function(a) a.ModifiedUserName))
+            Assert.Null(panel.View.CurrentVendor.cARFList(0).VendorAdj_ID)
+            Assert.Null(panel.View.CurrentVendor.cARFList(0).cARFD4List(0).IncludeVenAdjIn)
         End Using
     End Sub
 
@@ -205,13 +207,13 @@ Public Class JobTests
         End Using
     End Sub
 
-    ''' <summary>Answers Yes to the next message box, as the user does.</summary>
-    Private Shared Sub ConfirmNextMessageBox()
+    ''' <summary>Answers the next message box, as the user does.</summary>
+    Private Shared Sub AnswerNextMessageBox(ByVal answer As String)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick,
             Sub()
                 For Each box As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                    Dim yes = box.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                    Dim yes = box.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = answer)
                     If yes IsNot Nothing Then
                         timer.Dispose()
                         yes.PerformClick()

@@ -103,6 +103,21 @@ Friend Class Panel
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Fills the fields a Summary adjustment needs, as the user does.</summary>
+    Public Sub FillSummary(ByVal description As String)
+        Type(View.txtDescription, description)
+        Type(View.txtAmountValue, "12.50")
+        Click(View.rdoAdjustmentType.Controls(0).Controls(0))
+        Click(View.rdoType.Controls(0).Controls(0))
+        PickDate(View.dtePayment, New Date(2026, 12, 1))
+    End Sub
+
+    ''' <summary>Picks a date in the calendar (the picker's own Value, not the designer's).</summary>
+    Public Sub PickDate(ByVal picker As DateTimePicker, ByVal value As Date)
+        picker.Value = value
+        Application.DoEvents()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not Shell.IsDisposed Then Shell.Close()
         File.Delete(DataFile)
