@@ -9,7 +9,7 @@ Namespace Infrastructure.Layout
 
         Private ReadOnly lblHeader As New Label With {.Dock = DockStyle.Top, .Height = 24,
             .Font = New Font("Tahoma", 10.0!, FontStyle.Bold), .TextAlign = ContentAlignment.MiddleLeft}
-        Protected WithEvents baseNavigatorUserControl As New NavigatorUserControl
+        Protected baseNavigatorUserControl As New NavigatorUserControl
         Protected txtFocus As New TextBox With {.Location = New Point(-200, -200), .Size = New Size(10, 20)}
         Protected lblModifiedUser As New Label With {.AutoSize = True}
         Protected lblmodifiedDate As New Label With {.AutoSize = True}
