@@ -142,9 +142,9 @@ Public Class VendorAdjustmentPresenter
                     ' Rebuilds OrigDtTime from the edited date and time parts, the reverse of
                     ' the split in CalculateARFD5Balance. If the text doesn't parse,
                     ' OrigDtTime stays unchanged.
-                    Dim strDtTime As String = VenAdj.OrigDate.Value.ToString("MM/dd/yyyy") & " " & VenAdj.Time.Value.ToString("HH:mm:ss")
-                    If DateTime.TryParse(strDtTime, DateTime.MinValue) Then
-                        VenAdj.OrigDtTime = DateTime.Parse(strDtTime)
+                    Dim strDtTime As String = VenAdj.OrigDate.Value.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & " " & VenAdj.Time.Value.ToString("HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+                    If DateTime.TryParse(strDtTime, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, DateTime.MinValue) Then
+                        VenAdj.OrigDtTime = DateTime.Parse(strDtTime, Globalization.CultureInfo.InvariantCulture)
                     End If
                 End If
             End If

@@ -158,6 +158,17 @@ Public Class JobTests
 
     <Fact>
     Public Sub SavesAddsChangesDeletesAndUnlinksForTheNextStart()
+        ' A culture that writes the day before the month must not lose the edited date.
+        Dim culture As Globalization.CultureInfo = Globalization.CultureInfo.CurrentCulture
+        Globalization.CultureInfo.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            SaveAndReopen()
+        Finally
+            Globalization.CultureInfo.CurrentCulture = culture
+        End Try
+    End Sub
+
+    Private Shared Sub SaveAndReopen()
         Using panel As New Panel()
             Dim view = panel.View
             AnswerNextMessageBox("Yes")

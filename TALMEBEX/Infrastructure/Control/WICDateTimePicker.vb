@@ -92,6 +92,8 @@ Namespace Infrastructure.Control
             _showing = True
             If _value.HasValue Then MyBase.Value = _value.Value
             MyBase.CustomFormat = If(_value.HasValue, _format, " ")
+            ' Mono repaints no new format by itself.
+            Invalidate()
             _showing = False
         End Sub
 
