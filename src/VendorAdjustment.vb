@@ -237,8 +237,8 @@ Public Class VendorAdjustment
 		End If
 
 		If Not _unitAccess Is Nothing Then
-			Dim AuthPAnel As Level = _presenter.GetExecutePermissionLevel("EBT Vendor Adjustment Approval")
-			_canApprove = AuthPAnel <> Level.None
+			Dim ApprovalLevel As Level = _presenter.GetExecutePermissionLevel("EBT Vendor Adjustment Approval")
+			_canApprove = ApprovalLevel <> Level.None
 			Me._canAdd = _unitAccess.CanAdd
 			' Approved adjustments can be edited or deleted only by staff who hold approval
 			' permission. Sent adjustments can never be deleted.
@@ -417,45 +417,45 @@ Public Class VendorAdjustment
 
 	Private Sub SetRequiredBasedOnSelection()
 		Dim IsTransIDSummary As Boolean?
-		Dim blnIsNo As Boolean
+		Dim blnIsSummary As Boolean
 		Dim NullDecimal As Decimal?
 		Dim NullInteger As Integer?
 		Dim NullDate As Date?
 
-		' YesText is "Summary" and NoText is "Transaction", so blnIsNo is True for Summary.
+		' YesText is "Summary" and NoText is "Transaction", so blnIsSummary is True for Summary.
 		' Summary makes the original-data fields optional and read-only; Transaction makes them
 		' required and editable.
 		IsTransIDSummary = rdoType.NullableValue
 		If IsTransIDSummary.HasValue Then
 			IsTransIDSummary = rdoType.NullableValue
-			blnIsNo = IsTransIDSummary.Value
-			extBase.SetRequired(lblMRCCode, Not blnIsNo)
-			extBase.SetRequired(lblPAN, Not blnIsNo)
-			extBase.SetRequired(lblOrigMRCCode, Not blnIsNo)
-			extBase.SetRequired(lblOrigTraceNr, Not blnIsNo)
-			extBase.SetRequired(lblDate, Not blnIsNo)
-			extBase.SetRequired(lblTime, Not blnIsNo)
-			extBase.SetRequired(lblInsitutionId, Not blnIsNo)
+			blnIsSummary = IsTransIDSummary.Value
+			extBase.SetRequired(lblMRCCode, Not blnIsSummary)
+			extBase.SetRequired(lblPAN, Not blnIsSummary)
+			extBase.SetRequired(lblOrigMRCCode, Not blnIsSummary)
+			extBase.SetRequired(lblOrigTraceNr, Not blnIsSummary)
+			extBase.SetRequired(lblDate, Not blnIsSummary)
+			extBase.SetRequired(lblTime, Not blnIsSummary)
+			extBase.SetRequired(lblInsitutionId, Not blnIsSummary)
 			'Change the appearance based on the radio button
-			cboOrigMRCCode.ReadOnly = blnIsNo
-			cboOrigMRCCode.TabStop = Not blnIsNo
-			dtmDate.ReadOnly = blnIsNo
-			dtmDate.TabStop = Not blnIsNo
-			dtmTime.Enabled = Not blnIsNo
-			dtmTime.TabStop = Not blnIsNo
+			cboOrigMRCCode.ReadOnly = blnIsSummary
+			cboOrigMRCCode.TabStop = Not blnIsSummary
+			dtmDate.ReadOnly = blnIsSummary
+			dtmDate.TabStop = Not blnIsSummary
+			dtmTime.Enabled = Not blnIsSummary
+			dtmTime.TabStop = Not blnIsSummary
 
-			txtPANValue.ReadOnly = blnIsNo
-			txtPANValue.TabStop = Not blnIsNo
-			txtSysTraceAuditNrValue.ReadOnly = blnIsNo
-			txtSysTraceAuditNrValue.TabStop = Not blnIsNo
-			txtInsitutitonIdValue.ReadOnly = blnIsNo
-			txtInsitutitonIdValue.TabStop = Not blnIsNo
+			txtPANValue.ReadOnly = blnIsSummary
+			txtPANValue.TabStop = Not blnIsSummary
+			txtSysTraceAuditNrValue.ReadOnly = blnIsSummary
+			txtSysTraceAuditNrValue.TabStop = Not blnIsSummary
+			txtInsitutitonIdValue.ReadOnly = blnIsSummary
+			txtInsitutitonIdValue.TabStop = Not blnIsSummary
 
 			' Summary adjustments carry no original transaction data, so the values are cleared on
 			' the record. ReadValue then pushes them back to the controls, because several of
 			' these bindings never write to the source. Time is reset to the current time rather
 			' than emptied.
-			If blnIsNo AndAlso Not CurrentVendorAdj Is Nothing Then
+			If blnIsSummary AndAlso Not CurrentVendorAdj Is Nothing Then
 				'Change the databindings if no
 				CurrentVendorAdj.CardNr = NullDecimal
 				txtPANValue.DataBindings(0).ReadValue()

@@ -33,7 +33,7 @@ Public Class VendorAdjustmentPresenter
     Private _origClaimList As ClientList(Of cClaimErrorCodeReadonly)
     Private _currentVendorAdj As cVendorAdjustment
     Private _loginStfPId As Guid
-    Private _loginStaffPPerson As String
+    Private _loginStaffPerson As String
 
     Public ReadOnly Property ClaimErrorCodeList() As ClientList(Of cClaimErrorCodeReadonly)
         Get
@@ -80,10 +80,10 @@ Public Class VendorAdjustmentPresenter
     Public ReadOnly Property LoginStaffPerson() As String
         Get
             ' Nothing marks "not loaded"; once a value is fetched it is reused.
-            If _loginStaffPPerson Is Nothing Then
-                _loginStaffPPerson = _loginService.GetUserID()
+            If _loginStaffPerson Is Nothing Then
+                _loginStaffPerson = _loginService.GetUserID()
             End If
-            Return _loginStaffPPerson
+            Return _loginStaffPerson
         End Get
     End Property
 
@@ -158,12 +158,12 @@ Public Class VendorAdjustmentPresenter
 
         thisVendor = DataService.VendorRSR
         If thisVendor IsNot Nothing Then
-            Dim dcSumOfOrig As Decimal = 0D
+            Dim dcBalance As Decimal = 0D
             Dim dcSumOfAdj As Decimal = 0D
             For Each thisVenAdj In thisVendor.cVendorAdjustmentList
                 ' The running balance restarts for every adjustment, so balances never carry
                 ' across adjustments.
-                dcSumOfOrig = thisVenAdj.AdjustAmt
+                dcBalance = thisVenAdj.AdjustAmt
                 ' The stored date-time is split into the separate date and time fields the
                 ' view edits. SaveData joins them back together.
                 If thisVenAdj.OrigDtTime.HasValue Then
@@ -185,8 +185,8 @@ Public Class VendorAdjustmentPresenter
                 ' entries 30 and 20 gives balances 70 and 50.
                 For Each thisCARFD5Adj As cARFD5Adjustment In thisVenAdj.cARFD5AdjustmentList
                     dcSumOfAdj = thisCARFD5Adj.AdjustAmt
-                    thisCARFD5Adj.Balance = dcSumOfOrig - dcSumOfAdj
-                    dcSumOfOrig = thisCARFD5Adj.Balance
+                    thisCARFD5Adj.Balance = dcBalance - dcSumOfAdj
+                    dcBalance = thisCARFD5Adj.Balance
                 Next
             Next
         End If
