@@ -290,7 +290,7 @@ Public Class VendorAdjustment
 		If DeleteOK Then
 			If bsVendorAdjustment.Count > 0 AndAlso Not CurrentVendorAdj Is Nothing Then
 				' Remove the current adjustment rec from the record
-				If Not CType(CurrentVendorAdj, cWICBusinessObject).isNew Then
+				If Not CurrentVendorAdj.isNew Then
 					'The record was in the collection so add it to the delete list
 					CurrentVendor.cVendorAdjustmentDeletedList.Add(CurrentVendorAdj)
 				End If
@@ -302,20 +302,16 @@ Public Class VendorAdjustment
 					Dim ClientList As New ClientList(Of cARF)
 					Dim ARFSearch As New Hashtable
 					Dim ResetRecord As cARF
-					Dim NullGuid As System.Nullable(Of Guid)
 					Dim ARFD4Record As cARFD4
-					Dim YesResetIncludeIn As Boolean?
-					Dim NoResetIncludeIn As Boolean?
 					ARFSearch.Add("VendorAdj_Id", CurrentVendorAdj.ID)
 					CurrentVendor.cARFList.FindIntheList(ARFSearch, ClientList)
 					For Each ResetRecord In ClientList
-						ResetRecord.VendorAdj_ID = NullGuid
+						ResetRecord.VendorAdj_ID = Nothing
 						ResetRecord.VendorAdjList.Clear()
 						For Each ARFD4Record In ResetRecord.cARFD4List
-							YesResetIncludeIn = ARFD4Record.IncludeVenAdjIn
-							If YesResetIncludeIn.HasValue Then
+							If ARFD4Record.IncludeVenAdjIn.HasValue Then
 								If ARFD4Record.IncludeVenAdjIn.Value Then
-									ARFD4Record.IncludeVenAdjIn = NoResetIncludeIn
+									ARFD4Record.IncludeVenAdjIn = Nothing
 								End If
 							End If
 						Next ARFD4Record
@@ -350,7 +346,7 @@ Public Class VendorAdjustment
 	Private Sub bsVendorAdjustment_CurrentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles bsVendorAdjustment.CurrentChanged
 		If _enableValidate AndAlso Not _presenter Is Nothing AndAlso Not NavigatorControl.BindingSource Is Nothing Then
 			' On a change of current record, only new records are validated.
-			If Not CurrentVendorAdj Is Nothing AndAlso CType(CurrentVendorAdj, cWICBusinessObject).isNew Then
+			If Not CurrentVendorAdj Is Nothing AndAlso CurrentVendorAdj.isNew Then
 				Dim validateStatus As Boolean = _presenter.Validate(CurrentVendorAdj)
 				NavigatorControl.EnableNavigation = validateStatus
 				rdoUnapproved.Enabled = validateStatus
@@ -418,16 +414,12 @@ Public Class VendorAdjustment
 	Private Sub SetRequiredBasedOnSelection()
 		Dim IsTransIDSummary As Boolean?
 		Dim blnIsSummary As Boolean
-		Dim NullDecimal As Decimal?
-		Dim NullInteger As Integer?
-		Dim NullDate As Date?
 
 		' YesText is "Summary" and NoText is "Transaction", so blnIsSummary is True for Summary.
 		' Summary makes the original-data fields optional and read-only; Transaction makes them
 		' required and editable.
 		IsTransIDSummary = rdoType.NullableValue
 		If IsTransIDSummary.HasValue Then
-			IsTransIDSummary = rdoType.NullableValue
 			blnIsSummary = IsTransIDSummary.Value
 			extBase.SetRequired(lblMRCCode, Not blnIsSummary)
 			extBase.SetRequired(lblPAN, Not blnIsSummary)
@@ -456,14 +448,14 @@ Public Class VendorAdjustment
 			' these bindings never write to the source. Time is reset to the current time rather
 			' than emptied.
 			If blnIsSummary AndAlso Not CurrentVendorAdj Is Nothing Then
-				'Change the databindings if no
-				CurrentVendorAdj.CardNr = NullDecimal
+				'Change the databindings if summary
+				CurrentVendorAdj.CardNr = Nothing
 				txtPANValue.DataBindings(0).ReadValue()
 				CurrentVendorAdj.OrigMRCCd = String.Empty
 				cboOrigMRCCode.DataBindings(0).ReadValue()
-				CurrentVendorAdj.OrigSysTraceAuditNr = NullInteger
+				CurrentVendorAdj.OrigSysTraceAuditNr = Nothing
 				txtSysTraceAuditNrValue.DataBindings(0).ReadValue()
-				CurrentVendorAdj.OrigDate = NullDate
+				CurrentVendorAdj.OrigDate = Nothing
 				dtmDate.DataBindings(0).ReadValue()
 				CurrentVendorAdj.Time = Date.Now
 				dtmTime.DataBindings(0).ReadValue()

@@ -159,7 +159,6 @@ Public Class VendorAdjustmentPresenter
         thisVendor = DataService.VendorRSR
         If thisVendor IsNot Nothing Then
             Dim dcBalance As Decimal = 0D
-            Dim dcSumOfAdj As Decimal = 0D
             For Each thisVenAdj In thisVendor.cVendorAdjustmentList
                 ' The running balance restarts for every adjustment, so balances never carry
                 ' across adjustments.
@@ -184,8 +183,7 @@ Public Class VendorAdjustmentPresenter
                 ' entry subtracts its own AdjustAmt from the previous balance. E.g. 100 with
                 ' entries 30 and 20 gives balances 70 and 50.
                 For Each thisCARFD5Adj As cARFD5Adjustment In thisVenAdj.cARFD5AdjustmentList
-                    dcSumOfAdj = thisCARFD5Adj.AdjustAmt
-                    thisCARFD5Adj.Balance = dcBalance - dcSumOfAdj
+                    thisCARFD5Adj.Balance = dcBalance - thisCARFD5Adj.AdjustAmt
                     dcBalance = thisCARFD5Adj.Balance
                 Next
             Next
@@ -194,9 +192,7 @@ Public Class VendorAdjustmentPresenter
     End Sub
 
     Public Function IsEBTState() As Boolean
-        Dim bDelivery As Boolean
-        bDelivery = DataService.IsEbtFoodDelivery
-        Return bDelivery
+        Return DataService.IsEbtFoodDelivery
     End Function
 
     Public Function IsOnlineEBT() As Boolean?
@@ -204,9 +200,7 @@ Public Class VendorAdjustmentPresenter
     End Function
 
     Public Function CreateNewVendorAdj(ByVal CurrentVendorId As Guid) As cVendorAdjustment
-        Dim newDisp As cVendorAdjustment
-        newDisp = New cVendorAdjustment(True, CurrentVendorId, IsEBTState, IsOnlineEBT)
-        Return newDisp
+        Return New cVendorAdjustment(True, CurrentVendorId, IsEBTState, IsOnlineEBT)
     End Function
 
     Public Function Validate(ByVal CurrentVendorAdj As cVendorAdjustment) As Boolean
